@@ -3,6 +3,9 @@ Imports System.Drawing
 Imports System.ComponentModel
 
 Public Class dotmatriks
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Public Enum animate
         none
         blink
@@ -1063,6 +1066,55 @@ Public Class dotmatriks
         ElseIf animasi = animate.outOneByOne Then
             outOneByOne()
         End If
+    End Sub
+    ''' <summary>
+    ''' none stops all eight timers and puts the text back in place, and iAuto sizes the control to
+    ''' fit it. Counter is left as it is; every other animation starts from here.
+    ''' </summary>
+    Private Sub none()
+        timerBlink.Enabled = False
+        timerLeftRight.Enabled = False
+        timerLeft.Enabled = False
+        timerRight.Enabled = False
+        timerUp.Enabled = False
+        timerDown.Enabled = False
+        timerInsertOneByOne.Enabled = False
+        timerOutOneByOne.Enabled = False
+        iText = words
+        _iLoc = New Point(0, 0)
+        iAuto = True
+    End Sub
+    Private Sub blink()
+        none()
+        timerBlink.Enabled = True
+    End Sub
+    Private Sub moveLeftRight()
+        none()
+        timerLeftRight.Enabled = True
+    End Sub
+    Private Sub moveLeft()
+        none()
+        timerLeft.Enabled = True
+    End Sub
+    Private Sub moveRight()
+        none()
+        timerRight.Enabled = True
+    End Sub
+    Private Sub moveUp()
+        none()
+        timerUp.Enabled = True
+    End Sub
+    Private Sub moveBottom()
+        none()
+        timerDown.Enabled = True
+    End Sub
+    Private Sub insertOneByOne()
+        none()
+        timerInsertOneByOne.Enabled = True
+    End Sub
+    Private Sub outOneByOne()
+        none()
+        timerOutOneByOne.Enabled = True
     End Sub
     ''' <summary>
     ''' Counter is shared by every animation except out-one-by-one, which uses counterout. Switching

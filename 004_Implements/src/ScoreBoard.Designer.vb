@@ -124,7 +124,7 @@ Partial Class ScoreBoard
         '
         'dotTime
         '
-        Me.dotTime.Animation = dotmatriks.dotmatriks.animate.[Static]
+        Me.dotTime.Animation = dotmatriks.dotmatriks.animate.none
         Me.dotTime.Location = New System.Drawing.Point(28, 54)
         Me.dotTime.Name = "dotTime"
         Me.dotTime.offColor = System.Drawing.Color.Pink
@@ -133,14 +133,14 @@ Partial Class ScoreBoard
         Me.dotTime.onShadowColor = System.Drawing.Color.Red
         Me.dotTime.Size = New System.Drawing.Size(80, 80)
         Me.dotTime.SizeText = 16
-        Me.dotTime.StyleText = dotmatriks.dotmatriks.style.Arial
+        Me.dotTime.StyleText = dotmatriks.dotmatriks.style.gradient
         Me.dotTime.TabIndex = 12
         Me.dotTime.Text = "Dotmatriks1"
         Me.dotTime.TextShow = "a"
         '
         'dotHome
         '
-        Me.dotHome.Animation = dotmatriks.dotmatriks.animate.[Static]
+        Me.dotHome.Animation = dotmatriks.dotmatriks.animate.none
         Me.dotHome.Location = New System.Drawing.Point(28, 256)
         Me.dotHome.Name = "dotHome"
         Me.dotHome.offColor = System.Drawing.Color.LightPink
@@ -149,14 +149,14 @@ Partial Class ScoreBoard
         Me.dotHome.onShadowColor = System.Drawing.Color.Red
         Me.dotHome.Size = New System.Drawing.Size(75, 75)
         Me.dotHome.SizeText = 15
-        Me.dotHome.StyleText = dotmatriks.dotmatriks.style.Arial
+        Me.dotHome.StyleText = dotmatriks.dotmatriks.style.gradient
         Me.dotHome.TabIndex = 13
         Me.dotHome.Text = "Dotmatriks1"
         Me.dotHome.TextShow = "a"
         '
         'dotTogo
         '
-        Me.dotTogo.Animation = dotmatriks.dotmatriks.animate.[Static]
+        Me.dotTogo.Animation = dotmatriks.dotmatriks.animate.none
         Me.dotTogo.Location = New System.Drawing.Point(208, 256)
         Me.dotTogo.Name = "dotTogo"
         Me.dotTogo.offColor = System.Drawing.Color.LightPink
@@ -165,14 +165,14 @@ Partial Class ScoreBoard
         Me.dotTogo.onShadowColor = System.Drawing.Color.Red
         Me.dotTogo.Size = New System.Drawing.Size(75, 75)
         Me.dotTogo.SizeText = 15
-        Me.dotTogo.StyleText = dotmatriks.dotmatriks.style.Arial
+        Me.dotTogo.StyleText = dotmatriks.dotmatriks.style.gradient
         Me.dotTogo.TabIndex = 14
         Me.dotTogo.Text = "Dotmatriks1"
         Me.dotTogo.TextShow = "a"
         '
         'dotGuest
         '
-        Me.dotGuest.Animation = dotmatriks.dotmatriks.animate.[Static]
+        Me.dotGuest.Animation = dotmatriks.dotmatriks.animate.none
         Me.dotGuest.Location = New System.Drawing.Point(413, 256)
         Me.dotGuest.Name = "dotGuest"
         Me.dotGuest.offColor = System.Drawing.Color.LightPink
@@ -181,7 +181,7 @@ Partial Class ScoreBoard
         Me.dotGuest.onShadowColor = System.Drawing.Color.Red
         Me.dotGuest.Size = New System.Drawing.Size(75, 75)
         Me.dotGuest.SizeText = 15
-        Me.dotGuest.StyleText = dotmatriks.dotmatriks.style.Arial
+        Me.dotGuest.StyleText = dotmatriks.dotmatriks.style.gradient
         Me.dotGuest.TabIndex = 15
         Me.dotGuest.Text = "Dotmatriks1"
         Me.dotGuest.TextShow = "a"
@@ -236,7 +236,7 @@ Partial Class ScoreBoard
         '
         'dotWin
         '
-        Me.dotWin.Animation = dotmatriks.dotmatriks.animate.Slider
+        Me.dotWin.Animation = dotmatriks.dotmatriks.animate.moveLeftRight
         Me.dotWin.Location = New System.Drawing.Point(161, 282)
         Me.dotWin.Name = "dotWin"
         Me.dotWin.offColor = System.Drawing.Color.Pink
@@ -245,14 +245,14 @@ Partial Class ScoreBoard
         Me.dotWin.onShadowColor = System.Drawing.Color.Red
         Me.dotWin.Size = New System.Drawing.Size(349, 100)
         Me.dotWin.SizeText = 20
-        Me.dotWin.StyleText = dotmatriks.dotmatriks.style.Arial
+        Me.dotWin.StyleText = dotmatriks.dotmatriks.style.gradient
         Me.dotWin.TabIndex = 1
         Me.dotWin.Text = "Dotmatriks1"
         Me.dotWin.TextShow = "WIN"
         '
         'dotWiner
         '
-        Me.dotWiner.Animation = dotmatriks.dotmatriks.animate.Hanging
+        Me.dotWiner.Animation = dotmatriks.dotmatriks.animate.insertOneByOne
         Me.dotWiner.Location = New System.Drawing.Point(28, 134)
         Me.dotWiner.Name = "dotWiner"
         Me.dotWiner.offColor = System.Drawing.Color.Pink
@@ -261,7 +261,7 @@ Partial Class ScoreBoard
         Me.dotWiner.onShadowColor = System.Drawing.Color.Red
         Me.dotWiner.Size = New System.Drawing.Size(391, 85)
         Me.dotWiner.SizeText = 17
-        Me.dotWiner.StyleText = dotmatriks.dotmatriks.style.Arial
+        Me.dotWiner.StyleText = dotmatriks.dotmatriks.style.gradient
         Me.dotWiner.TabIndex = 0
         Me.dotWiner.Text = "Dotmatriks1"
         Me.dotWiner.TextShow = "    "

@@ -28,7 +28,7 @@ Partial Class countDown
         '
         'Dotmatriks1
         '
-        Me.Dotmatriks1.Animation = dotmatriks.dotmatriks.animate.SlidetoLeft
+        Me.Dotmatriks1.Animation = dotmatriks.dotmatriks.animate.moveLeft
         Me.Dotmatriks1.Location = New System.Drawing.Point(12, 9)
         Me.Dotmatriks1.Name = "Dotmatriks1"
         Me.Dotmatriks1.offColor = System.Drawing.Color.Silver
@@ -37,7 +37,7 @@ Partial Class countDown
         Me.Dotmatriks1.onShadowColor = System.Drawing.Color.Red
         Me.Dotmatriks1.Size = New System.Drawing.Size(705, 75)
         Me.Dotmatriks1.SizeText = 15
-        Me.Dotmatriks1.StyleText = dotmatriks.dotmatriks.style.Standar
+        Me.Dotmatriks1.StyleText = dotmatriks.dotmatriks.style.normal
         Me.Dotmatriks1.TabIndex = 0
         Me.Dotmatriks1.Text = "Dotmatriks1"
         Me.Dotmatriks1.TextShow = "pbk"

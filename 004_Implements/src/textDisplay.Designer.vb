@@ -29,7 +29,7 @@ Partial Class textDisplay
         '
         'dmText
         '
-        Me.dmText.Animation = dotmatriks.dotmatriks.animate.updown
+        Me.dmText.Animation = dotmatriks.dotmatriks.animate.moveUp
         Me.dmText.BackColor = System.Drawing.Color.Transparent
         Me.dmText.Location = New System.Drawing.Point(12, 525)
         Me.dmText.Name = "dmText"
@@ -39,14 +39,14 @@ Partial Class textDisplay
         Me.dmText.onShadowColor = System.Drawing.Color.Red
         Me.dmText.Size = New System.Drawing.Size(505, 50)
         Me.dmText.SizeText = 10
-        Me.dmText.StyleText = dotmatriks.dotmatriks.style._5x5
+        Me.dmText.StyleText = dotmatriks.dotmatriks.style.normal
         Me.dmText.TabIndex = 0
         Me.dmText.Text = "Dotmatriks1"
         Me.dmText.TextShow = "UJIAN PBK"
         '
         'dmDate
         '
-        Me.dmDate.Animation = dotmatriks.dotmatriks.animate.blank
+        Me.dmDate.Animation = dotmatriks.dotmatriks.animate.blink
         Me.dmDate.BackColor = System.Drawing.Color.Transparent
         Me.dmDate.Location = New System.Drawing.Point(12, 479)
         Me.dmDate.Name = "dmDate"
@@ -56,7 +56,7 @@ Partial Class textDisplay
         Me.dmDate.onShadowColor = System.Drawing.Color.Maroon
         Me.dmDate.Size = New System.Drawing.Size(119, 35)
         Me.dmDate.SizeText = 7
-        Me.dmDate.StyleText = dotmatriks.dotmatriks.style._5x5
+        Me.dmDate.StyleText = dotmatriks.dotmatriks.style.normal
         Me.dmDate.TabIndex = 2
         Me.dmDate.Text = "Dotmatriks1"
         Me.dmDate.TextShow = "pbk"

@@ -30,7 +30,7 @@ Partial Class timeDisplay
         '
         'dmTime
         '
-        Me.dmTime.Animation = dotmatriks.dotmatriks.animate.blank
+        Me.dmTime.Animation = dotmatriks.dotmatriks.animate.blink
         Me.dmTime.BackColor = System.Drawing.Color.Transparent
         Me.dmTime.Location = New System.Drawing.Point(12, 500)
         Me.dmTime.Name = "dmTime"
@@ -40,7 +40,7 @@ Partial Class timeDisplay
         Me.dmTime.onShadowColor = System.Drawing.Color.Red
         Me.dmTime.Size = New System.Drawing.Size(214, 64)
         Me.dmTime.SizeText = 12
-        Me.dmTime.StyleText = dotmatriks.dotmatriks.style._5x5
+        Me.dmTime.StyleText = dotmatriks.dotmatriks.style.normal
         Me.dmTime.TabIndex = 0
         Me.dmTime.Text = "Dotmatriks1"
         Me.dmTime.TextShow = "pbk"
@@ -51,7 +51,7 @@ Partial Class timeDisplay
         '
         'dmDate
         '
-        Me.dmDate.Animation = dotmatriks.dotmatriks.animate.blank
+        Me.dmDate.Animation = dotmatriks.dotmatriks.animate.blink
         Me.dmDate.BackColor = System.Drawing.Color.Transparent
         Me.dmDate.Location = New System.Drawing.Point(12, 454)
         Me.dmDate.Name = "dmDate"
@@ -61,7 +61,7 @@ Partial Class timeDisplay
         Me.dmDate.onShadowColor = System.Drawing.Color.Red
         Me.dmDate.Size = New System.Drawing.Size(119, 35)
         Me.dmDate.SizeText = 7
-        Me.dmDate.StyleText = dotmatriks.dotmatriks.style._5x5
+        Me.dmDate.StyleText = dotmatriks.dotmatriks.style.normal
         Me.dmDate.TabIndex = 1
         Me.dmDate.Text = "Dotmatriks1"
         Me.dmDate.TextShow = "pbk"

@@ -1,0 +1,120 @@
+Imports System.Collections.Concurrent
+Imports System.Drawing
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs every test body on one STA thread: the My.Forms default instances, their timers and the
+''' display's message queue all belong to the thread that made them.
+''' </summary>
+Module UI
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private ReadOnly worker As Thread = StartWorker()
+
+    Private Function StartWorker() As Thread
+        Dim t As New Thread(Sub()
+                                For Each job In work.GetConsumingEnumerable()
+                                    job()
+                                Next
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        Return t
+    End Function
+
+    Sub Run(body As Action)
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim()
+            work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>
+    ''' Pumps the real message loop, so that timers tick, until the condition holds or the seconds
+    ''' run out; returns the condition.
+    ''' </summary>
+    Function WaitFor(condition As Func(Of Boolean), Optional seconds As Double = 5) As Boolean
+        Dim deadline = Date.Now.AddSeconds(seconds)
+        Do
+            Application.DoEvents()
+            If condition() Then Return True
+            Thread.Sleep(10)
+        Loop While Date.Now < deadline
+        Return condition()
+    End Function
+End Module
+
+''' <summary>
+''' Looks at what a dot-matrix control draws: it paints the control into a bitmap and samples the
+''' centre of every dot cell. A lit dot is red; off dots are pale, grey or black.
+''' </summary>
+Module Dots
+    Function Lit(control As Control) As HashSet(Of Point)
+        Dim pitch As Integer = CObj(control).SizeText
+        Dim cells As New HashSet(Of Point)
+        Using picture As New Bitmap(control.Width, control.Height), g = Graphics.FromImage(picture)
+            g.Clear(Color.White)
+            GetType(Control).GetMethod("OnPaint", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New PaintEventArgs(g, New Rectangle(Point.Empty, picture.Size))})
+            For col = 0 To picture.Width \ pitch - 1
+                For row = 0 To picture.Height \ pitch - 1
+                    Dim dot = picture.GetPixel(col * pitch + pitch \ 2, row * pitch + pitch \ 2)
+                    If dot.R > 100 AndAlso dot.G < 100 Then cells.Add(New Point(col, row))
+                Next
+            Next
+        End Using
+        Return cells
+    End Function
+
+    ''' <summary>
+    ''' The next frame that differs from the one given, as the timers draw it.
+    ''' </summary>
+    Function NextFrame(control As Control, frame As HashSet(Of Point)) As HashSet(Of Point)
+        Dim found As HashSet(Of Point) = frame
+        UI.WaitFor(Function()
+                       found = Lit(control)
+                       Return Not found.SetEquals(frame)
+                   End Function)
+        Return found
+    End Function
+
+    ''' <summary>
+    ''' moveLeft: from one tick to the next every lit dot moves one column to the left.
+    ''' </summary>
+    Sub AssertMovesLeft(control As Control)
+        Dim first = NextFrame(control, Lit(control))
+        Dim second = NextFrame(control, first)
+        Dim shifted = first.Where(Function(cell) cell.X > 0).Select(Function(cell) New Point(cell.X - 1, cell.Y))
+        Assert.NotEmpty(second)
+        Assert.True(second.SetEquals(shifted))
+    End Sub
+
+    ''' <summary>
+    ''' outOneByOne: each tick lights one letter fewer, down to none.
+    ''' </summary>
+    Sub AssertOutOneByOne(control As Control, length As Integer)
+        Dim counts As New List(Of Integer)
+        Dim frame = Lit(control)
+        For tick = 1 To length + 3
+            frame = NextFrame(control, frame)
+            counts.Add(frame.Select(Function(cell) cell.X \ 6).Distinct().Count())
+        Next
+        Dim start = counts.IndexOf(length)
+        Assert.InRange(start, 0, 2)
+        Assert.Equal(Enumerable.Range(0, length + 1).Reverse(), counts.Skip(start).Take(length + 1))
+    End Sub
+End Module
