@@ -7,6 +7,18 @@ Imports Xunit
 ''' </summary>
 Public Class DotmatriksTests
 
+    ''' <summary>
+    ''' The texts that the control shows in turn as its timers tick, the one it shows now first.
+    ''' </summary>
+    Private Shared Function Texts(control As dotmatriks.dotmatriks, count As Integer) As List(Of String)
+        Dim seen As New List(Of String) From {control.TextShow}
+        UI.WaitFor(Function()
+                       If seen.Last() <> control.TextShow Then seen.Add(control.TextShow)
+                       Return seen.Count = count
+                   End Function)
+        Return seen
+    End Function
+
     <Fact>
     Sub StaticTextLightsItsGlyphsAndSizesTheControl()
         UI.Run(Sub()
@@ -15,12 +27,9 @@ Public Class DotmatriksTests
                    board.Show()
                    board.txtSetHome.Text = "10"
                    board.btnSetHome.PerformClick()
-                   Dim one = {New Point(2, 0), New Point(1, 1), New Point(2, 1), New Point(2, 2), New Point(2, 3), New Point(1, 4), New Point(2, 4), New Point(3, 4)}
-                   Dim zero = {New Point(1, 0), New Point(2, 0), New Point(3, 0), New Point(0, 1), New Point(4, 1), New Point(0, 2), New Point(4, 2), New Point(0, 3), New Point(4, 3), New Point(1, 4), New Point(2, 4), New Point(3, 4)}
-                   Dim expected = one.Concat(zero.Select(Function(cell) New Point(cell.X + 6, cell.Y)))
                    UI.WaitFor(Function() board.dotHome.Width <> 75)
                    Assert.Equal(New Size(165, 75), board.dotHome.Size)
-                   Assert.True(Dots.Lit(board.dotHome).SetEquals(expected))
+                   Assert.True(Dots.Lit(board.dotHome).SetEquals(Dots.Ten()))
                End Sub)
     End Sub
 
@@ -31,12 +40,7 @@ Public Class DotmatriksTests
                    Dim window = MyProject.Forms.textDisplay
                    window.Show()
                    Dim text = window.dmDate.TextShow
-                   Dim seen As New List(Of String) From {text}
-                   UI.WaitFor(Function()
-                                  If seen.Last() <> window.dmDate.TextShow Then seen.Add(window.dmDate.TextShow)
-                                  Return seen.Count = 4
-                              End Function)
-                   Assert.Equal({text, Space(text.Length), text, Space(text.Length)}, seen)
+                   Assert.Equal({text, Space(text.Length), text, Space(text.Length)}, Texts(window.dmDate, 4))
                End Sub)
     End Sub
 
@@ -58,12 +62,7 @@ Public Class DotmatriksTests
                    Dim board = MyProject.Forms.ScoreBoard
                    board.Show()
                    board.dotWiner.TextShow = "Guest"
-                   Dim seen As New List(Of String) From {"Guest"}
-                   UI.WaitFor(Function()
-                                  If seen.Last() <> board.dotWiner.TextShow Then seen.Add(board.dotWiner.TextShow)
-                                  Return seen.Count = 7
-                              End Function)
-                   Assert.Equal({"Guest", "G    ", "Gu   ", "Gue  ", "Gues ", "Guest", "     "}, seen)
+                   Assert.Equal({"Guest", "G    ", "Gu   ", "Gue  ", "Gues ", "Guest", "     "}, Texts(board.dotWiner, 7))
                End Sub)
     End Sub
 

@@ -81,15 +81,32 @@ Module Dots
     End Function
 
     ''' <summary>
-    ''' The next frame that differs from the one given, as the timers draw it.
+    ''' The next frame that the control repaints and that differs from the one given: the control is
+    ''' drawn again only when it has been invalidated, as the screen is.
     ''' </summary>
     Function NextFrame(control As Control, frame As HashSet(Of Point)) As HashSet(Of Point)
         Dim found As HashSet(Of Point) = frame
+        Dim invalidated As Boolean = False
+        Dim handler As InvalidateEventHandler = Sub(sender, e) invalidated = True
+        AddHandler control.Invalidated, handler
         UI.WaitFor(Function()
-                       found = Lit(control)
+                       If invalidated Then
+                           invalidated = False
+                           found = Lit(control)
+                       End If
                        Return Not found.SetEquals(frame)
                    End Function)
+        RemoveHandler control.Invalidated, handler
         Return found
+    End Function
+
+    ''' <summary>
+    ''' The dots that "10" lights: the glyphs of 1 and 0, six columns apart.
+    ''' </summary>
+    Function Ten() As IEnumerable(Of Point)
+        Dim one = {New Point(2, 0), New Point(1, 1), New Point(2, 1), New Point(2, 2), New Point(2, 3), New Point(1, 4), New Point(2, 4), New Point(3, 4)}
+        Dim zero = {New Point(1, 0), New Point(2, 0), New Point(3, 0), New Point(0, 1), New Point(4, 1), New Point(0, 2), New Point(4, 2), New Point(0, 3), New Point(4, 3), New Point(1, 4), New Point(2, 4), New Point(3, 4)}
+        Return one.Concat(zero.Select(Function(cell) New Point(cell.X + 6, cell.Y)))
     End Function
 
     ''' <summary>

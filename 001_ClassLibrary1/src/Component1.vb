@@ -9,6 +9,10 @@ Imports System.Windows.Forms
 Public Class Component1
     Inherits Label
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     ''' <summary>
     ''' dot(column, row) holds one character cell. The first index is x, the second is y.
     ''' </summary>
@@ -280,7 +284,8 @@ Public Class Component1
             Next
         Next
         Dim offs As Short = 5
-        For i = 0 To sText.Length - 1
+        ' While timerOutOneByOne runs, only characters 0 to counterout are lit; at -1 none are.
+        For i = 0 To If(timerOutOneByOne.Enabled, counterout, sText.Length - 1)
 
 
             ' The last character reads only columns 0 to 4, so no trailing gap column is drawn
@@ -359,6 +364,55 @@ Public Class Component1
             outOneByOne()
         End If
 
+    End Sub
+    ''' <summary>
+    ''' none stops all eight timers and puts the text back in place, and iAuto sizes the control to
+    ''' fit it. Counter is left as it is; every other animation starts from here.
+    ''' </summary>
+    Private Sub none()
+        timerBlink.Enabled = False
+        timerLeftRight.Enabled = False
+        timerLeft.Enabled = False
+        timerRight.Enabled = False
+        timerUp.Enabled = False
+        timerDown.Enabled = False
+        timerInsertOneByOne.Enabled = False
+        timerOutOneByOne.Enabled = False
+        iText = words
+        _iLoc = New Point(0, 0)
+        iAuto = True
+    End Sub
+    Private Sub blink()
+        none()
+        timerBlink.Enabled = True
+    End Sub
+    Private Sub moveLeftRight()
+        none()
+        timerLeftRight.Enabled = True
+    End Sub
+    Private Sub moveLeft()
+        none()
+        timerLeft.Enabled = True
+    End Sub
+    Private Sub moveRight()
+        none()
+        timerRight.Enabled = True
+    End Sub
+    Private Sub moveUp()
+        none()
+        timerUp.Enabled = True
+    End Sub
+    Private Sub moveBottom()
+        none()
+        timerDown.Enabled = True
+    End Sub
+    Private Sub insertOneByOne()
+        none()
+        timerInsertOneByOne.Enabled = True
+    End Sub
+    Private Sub outOneByOne()
+        none()
+        timerOutOneByOne.Enabled = True
     End Sub
 
     Private Sub timerBlink_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerBlink.Tick

@@ -20,6 +20,9 @@ Public Class DotMatrix
             container.Add(Me)
         End If
     End Sub
+    Public Sub New()
+        InitializeComponent()
+    End Sub
 
     Enum style
         gradient
@@ -841,6 +844,55 @@ Public Class DotMatrix
             outOneByOne()
         End If
     End Sub
+    ''' <summary>
+    ''' none stops all eight timers and puts the text back in place, and iAuto sizes the control to
+    ''' fit it. Counter is left as it is; every other animation starts from here.
+    ''' </summary>
+    Private Sub none()
+        timerBlink.Enabled = False
+        timerLeftRight.Enabled = False
+        timerLeft.Enabled = False
+        timerRight.Enabled = False
+        timerUp.Enabled = False
+        timerDown.Enabled = False
+        timerInsertOneByOne.Enabled = False
+        timerOutOneByOne.Enabled = False
+        iText = words
+        _iLoc = New Point(0, 0)
+        iAuto = True
+    End Sub
+    Private Sub blink()
+        none()
+        timerBlink.Enabled = True
+    End Sub
+    Private Sub moveLeftRight()
+        none()
+        timerLeftRight.Enabled = True
+    End Sub
+    Private Sub moveLeft()
+        none()
+        timerLeft.Enabled = True
+    End Sub
+    Private Sub moveRight()
+        none()
+        timerRight.Enabled = True
+    End Sub
+    Private Sub moveUp()
+        none()
+        timerUp.Enabled = True
+    End Sub
+    Private Sub moveBottom()
+        none()
+        timerDown.Enabled = True
+    End Sub
+    Private Sub insertOneByOne()
+        none()
+        timerInsertOneByOne.Enabled = True
+    End Sub
+    Private Sub outOneByOne()
+        none()
+        timerOutOneByOne.Enabled = True
+    End Sub
 
    
     Private Sub timerBlink_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerBlink.Tick
@@ -908,6 +960,7 @@ Public Class DotMatrix
             _iLoc.X = -counter
             iAuto = False
         End If
+        Me.Invalidate()
     End Sub
     Dim bendera As Integer
     ''' <summary>
@@ -949,6 +1002,7 @@ Public Class DotMatrix
             _iLoc.Y = counter
             iAuto = False
         End If
+        Me.Invalidate()
     End Sub
 
   
@@ -964,6 +1018,7 @@ Public Class DotMatrix
             _iLoc.Y = counter
             iAuto = False
         End If
+        Me.Invalidate()
     End Sub
 
   
@@ -1003,5 +1058,6 @@ Public Class DotMatrix
         If counterout = -2 Then
             counterout = iText.Length - 1
         End If
+        Me.Invalidate()
     End Sub
 End Class
