@@ -7,18 +7,6 @@ Imports Xunit
 ''' </summary>
 Public Class DotmatriksTests
 
-    ''' <summary>
-    ''' The texts that the control shows in turn as its timers tick, the one it shows now first.
-    ''' </summary>
-    Private Shared Function Texts(control As dotmatriks.dotmatriks, count As Integer) As List(Of String)
-        Dim seen As New List(Of String) From {control.TextShow}
-        UI.WaitFor(Function()
-                       If seen.Last() <> control.TextShow Then seen.Add(control.TextShow)
-                       Return seen.Count = count
-                   End Function)
-        Return seen
-    End Function
-
     <Fact>
     Sub StaticTextLightsItsGlyphsAndSizesTheControl()
         UI.Run(Sub()
@@ -40,7 +28,7 @@ Public Class DotmatriksTests
                    Dim window = MyProject.Forms.textDisplay
                    window.Show()
                    Dim text = window.dmDate.TextShow
-                   Assert.Equal({text, Space(text.Length), text, Space(text.Length)}, Texts(window.dmDate, 4))
+                   Assert.Equal({text, Space(text.Length), text, Space(text.Length)}, Dots.Texts(window.dmDate, 4))
                End Sub)
     End Sub
 
@@ -51,7 +39,7 @@ Public Class DotmatriksTests
                    Dim window = MyProject.Forms.countDown
                    window.Show()
                    window.Dotmatriks1.TextShow = "pbk"
-                   Dots.AssertMovesLeft(window.Dotmatriks1)
+                   Dots.AssertMoves(window.Dotmatriks1, New Size(-1, 0))
                End Sub)
     End Sub
 
@@ -62,7 +50,7 @@ Public Class DotmatriksTests
                    Dim board = MyProject.Forms.ScoreBoard
                    board.Show()
                    board.dotWiner.TextShow = "Guest"
-                   Assert.Equal({"Guest", "G    ", "Gu   ", "Gue  ", "Gues ", "Guest", "     "}, Texts(board.dotWiner, 7))
+                   Assert.Equal({"Guest", "G    ", "Gu   ", "Gue  ", "Gues ", "Guest", "     "}, Dots.Texts(board.dotWiner, 7))
                End Sub)
     End Sub
 
@@ -74,6 +62,16 @@ Public Class DotmatriksTests
                    window.Show()
                    window.Dotmatriks1.Animation = dotmatriks.dotmatriks.animate.outOneByOne
                    Dots.AssertOutOneByOne(window.Dotmatriks1, 3)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub SwitchingAnimationStartsTheNewOneAfresh()
+        UI.Run(Sub()
+                   MyProject.Forms.ScoreBoard = Nothing
+                   Dim board = MyProject.Forms.ScoreBoard
+                   board.Show()
+                   Dots.AssertSwitchingStartsAfresh(board.dotTogo)
                End Sub)
     End Sub
 End Class

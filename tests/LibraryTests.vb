@@ -43,7 +43,17 @@ Public Class LibraryTests
     Sub MoveLeftMovesTheLitDotsLeft(kind As Type)
         UI.Run(Sub()
                    Using window = Shown(kind, "ABC", "moveLeft")
-                       Dots.AssertMovesLeft(window.Controls(0))
+                       Dots.AssertMoves(window.Controls(0), New Size(-1, 0))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Theory>
+    <MemberData(NameOf(Kinds))>
+    Sub MoveUpMovesTheLitDotsUp(kind As Type)
+        UI.Run(Sub()
+                   Using window = Shown(kind, "ABC", "moveUp")
+                       Dots.AssertMoves(window.Controls(0), New Size(0, -1))
                    End Using
                End Sub)
     End Sub
@@ -54,6 +64,16 @@ Public Class LibraryTests
         UI.Run(Sub()
                    Using window = Shown(kind, "ABC", "outOneByOne")
                        Dots.AssertOutOneByOne(window.Controls(0), 3)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Theory>
+    <MemberData(NameOf(Kinds))>
+    Sub SwitchingAnimationStartsTheNewOneAfresh(kind As Type)
+        UI.Run(Sub()
+                   Using window = Shown(kind, "A", "none")
+                       Dots.AssertSwitchingStartsAfresh(window.Controls(0))
                    End Using
                End Sub)
     End Sub

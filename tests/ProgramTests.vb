@@ -54,7 +54,8 @@ Public Class ProgramTests
 
     <Theory>
     <InlineData("3", "5", "Guest")>
-    <InlineData("4", "4", "Home")>
+    <InlineData("5", "3", "Home")>
+    <InlineData("4", "4", "Draw")>
     Sub SetBoardStartsTheCountdownThatNamesTheWinner(home As String, guest As String, winner As String)
         UI.Run(Sub()
                    MyProject.Forms.ScoreBoard = Nothing
@@ -79,6 +80,19 @@ Public Class ProgramTests
                    Assert.False(board.gbScore.Visible)
                    UI.WaitFor(Function() board.dotWiner.TextShow = winner)
                    Assert.Equal(winner, board.dotWiner.TextShow)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub SetBoardWithNoCountEndsTheGameAtTheFirstTick()
+        UI.Run(Sub()
+                   MyProject.Forms.ScoreBoard = Nothing
+                   Dim board = MyProject.Forms.ScoreBoard
+                   board.Show()
+                   board.btnSet.PerformClick()
+                   MyProject.Forms.setBoard.txtTimer.Text = ""
+                   MyProject.Forms.setBoard.btnStart.PerformClick()
+                   Assert.True(UI.WaitFor(Function() board.gbFinish.Visible, 3))
                End Sub)
     End Sub
 

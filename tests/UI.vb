@@ -110,28 +110,70 @@ Module Dots
     End Function
 
     ''' <summary>
-    ''' moveLeft: from one tick to the next every lit dot moves one column to the left.
+    ''' The letters that a frame lights: each takes six columns.
     ''' </summary>
-    Sub AssertMovesLeft(control As Control)
+    Function Letters(frame As HashSet(Of Point)) As Integer
+        Return frame.Select(Function(cell) cell.X \ 6).Distinct().Count()
+    End Function
+
+    ''' <summary>
+    ''' The texts that the control shows in turn as its timers tick, the one it shows now first.
+    ''' </summary>
+    Function Texts(control As Control, count As Integer) As List(Of String)
+        Dim seen As New List(Of String) From {CObj(control).TextShow}
+        UI.WaitFor(Function()
+                       If seen.Last() <> CObj(control).TextShow Then seen.Add(CObj(control).TextShow)
+                       Return seen.Count = count
+                   End Function)
+        Return seen
+    End Function
+
+    ''' <summary>
+    ''' From one tick to the next every lit dot moves by one step, (-1, 0) for moveLeft; dots that
+    ''' leave the control are gone.
+    ''' </summary>
+    Sub AssertMoves(control As Control, by As Size)
+        Dim pitch As Integer = CObj(control).SizeText
         Dim first = NextFrame(control, Lit(control))
         Dim second = NextFrame(control, first)
-        Dim shifted = first.Where(Function(cell) cell.X > 0).Select(Function(cell) New Point(cell.X - 1, cell.Y))
+        Dim shifted = first.Select(Function(cell) cell + by).Where(Function(cell) cell.X >= 0 AndAlso cell.Y >= 0 AndAlso cell.X < control.Width \ pitch AndAlso cell.Y < control.Height \ pitch)
         Assert.NotEmpty(second)
         Assert.True(second.SetEquals(shifted))
     End Sub
 
     ''' <summary>
-    ''' outOneByOne: each tick lights one letter fewer, down to none.
+    ''' outOneByOne: each tick lights one letter fewer, down to none. A shorter text given while it
+    ''' runs is lit in full.
     ''' </summary>
     Sub AssertOutOneByOne(control As Control, length As Integer)
-        Dim counts As New List(Of Integer)
         Dim frame = Lit(control)
-        For tick = 1 To length + 3
+        Dim counts As New List(Of Integer) From {Letters(frame)}
+        For tick = 1 To length + 2
             frame = NextFrame(control, frame)
-            counts.Add(frame.Select(Function(cell) cell.X \ 6).Distinct().Count())
+            counts.Add(Letters(frame))
         Next
         Dim start = counts.IndexOf(length)
         Assert.InRange(start, 0, 2)
         Assert.Equal(Enumerable.Range(0, length + 1).Reverse(), counts.Skip(start).Take(length + 1))
+        Assert.True(UI.WaitFor(Function() Letters(Lit(control)) = length))
+        CObj(control).TextShow = "1"
+        Assert.Equal(1, Letters(Lit(control)))
+    End Sub
+
+    ''' <summary>
+    ''' Blinks the control's one letter until its counter passes 5, the bounce limit for one letter,
+    ''' then bounces it: it starts one column right, and keeps the lit colour given. Then
+    ''' insertOneByOne starts from the letter, with the blank step after it.
+    ''' </summary>
+    Sub AssertSwitchingStartsAfresh(control As Object)
+        control.onColor = Color.Red
+        control.Animation = [Enum].Parse(control.Animation.GetType(), "blink")
+        UI.WaitFor(Function() False, 3.5)
+        control.Animation = [Enum].Parse(control.Animation.GetType(), "moveLeftRight")
+        AssertMoves(control, New Size(1, 0))
+        Assert.Equal(Color.Red, control.onColor)
+        control.Animation = [Enum].Parse(control.Animation.GetType(), "insertOneByOne")
+        Dim text As String = control.TextShow
+        Assert.Equal({text, " ", text}, Texts(control, 3))
     End Sub
 End Module

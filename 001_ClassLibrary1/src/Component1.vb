@@ -42,7 +42,7 @@ Public Class Component1
         gradient = 0
         normal
     End Enum
-    Private Shared tanda As Integer = 0
+    Private tanda As Integer = 0
 
     Private _style As style
     <Category("Dot Matrix")>
@@ -145,10 +145,12 @@ Public Class Component1
         End Get
         Set(ByVal value As String)
             ' words keeps the full text, and the animation timers rebuild iText from it. counter
-            ' is shared by every tick handler and restarts from 0 here.
+            ' is shared by every tick handler and restarts from 0 here, and counterout restarts
+            ' from the last character.
             iText = value
             words = iText
             counter = 0
+            counterout = iText.Length - 1
             Me.Invalidate()
         End Set
     End Property
@@ -279,7 +281,9 @@ Public Class Component1
                     coorY = 0 + (k * _size)
                     ' The off dots are painted first so that lit dots drawn later cover them. This
                     ' grid ignores _iLoc, so moving text slides over a fixed field of off dots.
-                    g.FillEllipse(New SolidBrush(_offColor), coorX, coorY, _size, _size)
+                    Using offBrush As New SolidBrush(_offColor)
+                        g.FillEllipse(offBrush, coorX, coorY, _size, _size)
+                    End Using
                 Next
             Next
         Next
@@ -317,8 +321,11 @@ Public Class Component1
 
                             iB = New Drawing2D.LinearGradientBrush(rekC, Me._onShadowColor, Me._offShadowColor, Drawing2D.LinearGradientMode.ForwardDiagonal)
                             g.FillEllipse(iB, lw, Y, _size, _size)
+                            iB.Dispose()
                         End If
                     End If
+                    onColor.Dispose()
+                    stroke.Dispose()
                 Next
             Next
 
@@ -367,7 +374,7 @@ Public Class Component1
     End Sub
     ''' <summary>
     ''' none stops all eight timers and puts the text back in place, and iAuto sizes the control to
-    ''' fit it. Counter is left as it is; every other animation starts from here.
+    ''' fit it. Counter starts again from 0; every other animation starts from here.
     ''' </summary>
     Private Sub none()
         timerBlink.Enabled = False
@@ -381,6 +388,7 @@ Public Class Component1
         iText = words
         _iLoc = New Point(0, 0)
         iAuto = True
+        counter = 0
     End Sub
     Private Sub blink()
         none()
@@ -462,9 +470,7 @@ Public Class Component1
         If counterout = -2 Then
             counterout = iText.Length - 1
         End If
-        ' Assigning the onColor property runs its setter, which stores this colour and calls
-        ' Invalidate, so every tick repaints with lit dots fixed at this semi-transparent red.
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Me.Invalidate()
     End Sub
 
     Private Sub timerDown_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerDown.Tick
@@ -480,7 +486,7 @@ Public Class Component1
             iAuto = False
         End If
 
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Me.Invalidate()
     End Sub
 
     Private Sub timerUp_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerUp.Tick
@@ -496,7 +502,7 @@ Public Class Component1
             iAuto = False
         End If
 
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Me.Invalidate()
     End Sub
 
     Private Sub timerLeft_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerLeft.Tick
@@ -518,7 +524,7 @@ Public Class Component1
             iAuto = False
         End If
 
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Me.Invalidate()
     End Sub
 
     Private Sub timerRight_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerRight.Tick
@@ -538,16 +544,15 @@ Public Class Component1
             iAuto = False
         End If
 
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Me.Invalidate()
 
     End Sub
 
     Private Sub timerLeftRight_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerLeftRight.Tick
         If counter = ((iText.Length * 5) + (iText.Length - 1)) Then
-            ' tanda is Shared, so every instance of this control reads and writes the same
-            ' direction flag. Starting from 0 the counter climbs to the limit, then falls to its
-            ' negative, then climbs again; for 3 characters the limit is 17, so the text swings 17
-            ' columns either way.
+            ' tanda is each instance's own direction flag. Starting from 0 the counter climbs to
+            ' the limit, then falls to its negative, then climbs again; for 3 characters the limit
+            ' is 17, so the text swings 17 columns either way.
             tanda = 1
         ElseIf counter = 0 - ((iText.Length * 5) + (iText.Length - 1)) Then
             tanda = 0
@@ -561,7 +566,7 @@ Public Class Component1
             iAuto = False
         End If
         _iLoc.X = counter
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Me.Invalidate()
     End Sub
 
 End Class

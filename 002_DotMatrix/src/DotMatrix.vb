@@ -131,11 +131,12 @@ Public Class DotMatrix
         End Get
         Set(ByVal Value As String)
             ' words keeps the full text, while the blink and insert timers overwrite iText with
-            ' padded copies built from it. Resetting counter restarts the running animation from
-            ' its first step.
+            ' padded copies built from it. Resetting counter and counterout restarts the running
+            ' animation from its first step.
             iText = Value
             words = iText
             counter = 0
+            counterout = iText.Length - 1
             Me.Invalidate()
         End Set
     End Property
@@ -159,7 +160,7 @@ Public Class DotMatrix
     Private _iLoc As Point
     ''' <summary>
     ''' One step counter is shared by the blink, scroll and insert timers. Switching animation
-    ''' carries its current value over, and TextShow resets it to 0.
+    ''' and TextShow reset it to 0.
     ''' </summary>
     Dim counter As Integer
     Private words As String
@@ -706,7 +707,7 @@ Public Class DotMatrix
                     uca(txe).dot(3, 3) = True
             End Select
         Next txe
-        ' This local tanda shadows the Shared field of the same name, so painting never changes
+        ' This local tanda shadows the field of the same name, so painting never changes
         ' the left/right direction.
         Dim tanda As Integer
         Dim t2 As Integer
@@ -727,6 +728,7 @@ Public Class DotMatrix
                     Dim y As Integer = (0) + (t3 * (_size))
                     Dim c As New SolidBrush(_offColor)
                     Graphic.FillEllipse(c, x, y, _size, _size)
+                    c.Dispose()
                 Next t3
             Next t1
         Next tanda
@@ -767,8 +769,11 @@ Public Class DotMatrix
                                     Dim gbOn As New Rectangle(x, y, _size, _size)
                                     Dim lgbOn As New LinearGradientBrush(gbOn, _onShadowColor, _offShadowColor, LinearGradientMode.ForwardDiagonal)
                                     Graphic.FillEllipse(lgbOn, x, y, _size, _size)
+                                    lgbOn.Dispose()
                                 End If
                             End If
+                            cOn.Dispose()
+                            cOff.Dispose()
                         Next t2
                     Next at1
                 Next c
@@ -800,8 +805,11 @@ Public Class DotMatrix
                                 Dim gbOn As New Rectangle(x, y, _size, _size)
                                 Dim lgbOn As New LinearGradientBrush(gbOn, _onShadowColor, _offShadowColor, LinearGradientMode.ForwardDiagonal)
                                 Graphic.FillEllipse(lgbOn, x, y, _size, _size)
+                                lgbOn.Dispose()
                             End If
                         End If
+                        cOn.Dispose()
+                        cOff.Dispose()
                     Next t2
                 Next at1
             Next c
@@ -846,7 +854,7 @@ Public Class DotMatrix
     End Sub
     ''' <summary>
     ''' none stops all eight timers and puts the text back in place, and iAuto sizes the control to
-    ''' fit it. Counter is left as it is; every other animation starts from here.
+    ''' fit it. Counter starts again from 0; every other animation starts from here.
     ''' </summary>
     Private Sub none()
         timerBlink.Enabled = False
@@ -860,6 +868,7 @@ Public Class DotMatrix
         iText = words
         _iLoc = New Point(0, 0)
         iAuto = True
+        counter = 0
     End Sub
     Private Sub blink()
         none()
@@ -913,10 +922,10 @@ Public Class DotMatrix
         Me.Invalidate()
     End Sub
     ''' <summary>
-    ''' This field is Shared, so every DotMatrix instance reads and writes this one direction flag.
-    ''' A value of 0 moves the text right and 1 moves it left.
+    ''' Each DotMatrix instance has its own direction flag. A value of 0 moves the text right and 1
+    ''' moves it left.
     ''' </summary>
-    Private Shared tanda As Integer = 0
+    Private tanda As Integer = 0
     Private Sub timerLeftRight_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerLeftRight.Tick
         ' The bounce limit is 6 dot columns per character minus the trailing gap, which is 6L - 1.
         ' For 3 characters counter swings between 17 and -17. The tests are equalities, so counter
@@ -936,10 +945,7 @@ Public Class DotMatrix
             iAuto = False
         End If
         _iLoc.X = counter
-        ' Assigning through the onColor property calls Invalidate, and that is what repaints the
-        ' text at its new _iLoc. It also replaces any lit colour set by the user with red at alpha
-        ' 200.
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Me.Invalidate()
     End Sub
 
    
@@ -983,9 +989,8 @@ Public Class DotMatrix
         End If
         ' As in timerLeft_Tick, the counter cycle shifts the text, but here _iLoc.X follows
         ' counter directly. For 2 characters the text steps from -10 right to 11, with 0 on the
-        ' wrap tick. The onColor setter's Invalidate repaints it, and the lit colour becomes red
-        ' at alpha 200.
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        ' wrap tick.
+        Me.Invalidate()
     End Sub
 
   

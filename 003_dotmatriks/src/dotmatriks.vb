@@ -34,7 +34,7 @@ Public Class dotmatriks
     ''' changed.
     ''' </summary>
     Private _style As style
-    Private Shared tanda As Integer = 0
+    Private tanda As Integer = 0
 
     <Description("Text Style"), Category("Dot Matrix")> _
     Public Property StyleText() As style
@@ -140,8 +140,9 @@ Public Class dotmatriks
             iText = value
             words = iText
             ' Counter is shared by blink, insert, scroll and bounce, so new text restarts
-            ' whichever of these is running.
+            ' whichever of these is running; counterout restarts out-one-by-one.
             counter = 0
+            counterout = iText.Length - 1
             Invalidate()
         End Set
     End Property
@@ -936,7 +937,9 @@ Public Class dotmatriks
                 Dim jgk As Integer = 0
                 Do While jgk <= iy - 1
                     Dim yx As Integer = 0 + (jgk * _size)
-                    g.FillEllipse(New SolidBrush(_offColor), xx, yx, _size, _size)
+                    Using offBrush As New SolidBrush(_offColor)
+                        g.FillEllipse(offBrush, xx, yx, _size, _size)
+                    End Using
                     jgk = jgk + 1
                 Loop
                 jgj = jgj + 1
@@ -982,8 +985,11 @@ Public Class dotmatriks
                                     ' along the diagonal; _onColor is not used in this style.
                                     Dim onGradientTmp As New LinearGradientBrush(offRect, _onShadowColor, _offShadowColor, LinearGradientMode.ForwardDiagonal)
                                     g.FillEllipse(onGradientTmp, iX2, iy2, _size, _size)
+                                    onGradientTmp.Dispose()
                                 End If
                             End If
+                            onbrushTmp.Dispose()
+                            offbrushTmp.Dispose()
                             i2 = i2 + 1
                         Loop
                         ji = ji + 1
@@ -1023,8 +1029,11 @@ Public Class dotmatriks
                                 ' As above, gradient style uses only the two shadow colours.
                                 Dim onGradientTmp As New LinearGradientBrush(offRect, _onShadowColor, _offShadowColor, LinearGradientMode.ForwardDiagonal)
                                 g.FillEllipse(onGradientTmp, iX1, iy1, _size, _size)
+                                onGradientTmp.Dispose()
                             End If
                         End If
+                        onbrushTmp1.Dispose()
+                        offbrushTmp1.Dispose()
                     Next
                 Next
             Next
@@ -1069,7 +1078,7 @@ Public Class dotmatriks
     End Sub
     ''' <summary>
     ''' none stops all eight timers and puts the text back in place, and iAuto sizes the control to
-    ''' fit it. Counter is left as it is; every other animation starts from here.
+    ''' fit it. Counter starts again from 0; every other animation starts from here.
     ''' </summary>
     Private Sub none()
         timerBlink.Enabled = False
@@ -1083,6 +1092,7 @@ Public Class dotmatriks
         iText = words
         _iLoc = New Point(0, 0)
         iAuto = True
+        counter = 0
     End Sub
     Private Sub blink()
         none()
@@ -1118,7 +1128,7 @@ Public Class dotmatriks
     End Sub
     ''' <summary>
     ''' Counter is shared by every animation except out-one-by-one, which uses counterout. Switching
-    ''' animation carries the old counter value over.
+    ''' animation starts it again from 0.
     ''' </summary>
     Dim counter As Integer
     Dim words As String
@@ -1182,10 +1192,7 @@ Public Class dotmatriks
             counterout = iText.Length - 1
         End If
 
-        ' Assigning onColor goes through its setter, which calls Invalidate; that is the only
-        ' thing that repaints this animation. It also replaces any user-chosen active colour with
-        ' a fixed red at alpha 200 on every tick.
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Invalidate()
     End Sub
 
     Private Sub timerDown_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerDown.Tick
@@ -1199,9 +1206,7 @@ Public Class dotmatriks
             _iLoc.Y = counter
             iAuto = False
         End If
-        ' As in the other tick handlers, this onColor assignment triggers the repaint and forces
-        ' the active colour to red at alpha 200.
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Invalidate()
     End Sub
 
     Private Sub timerUp_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerUp.Tick
@@ -1216,7 +1221,7 @@ Public Class dotmatriks
             _iLoc.Y = counter
             iAuto = False
         End If
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Invalidate()
     End Sub
     Dim tampung As Integer
     Dim bendera As Integer
@@ -1241,7 +1246,7 @@ Public Class dotmatriks
             _iLoc.X = 0 - counter
             iAuto = False
         End If
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Invalidate()
     End Sub
 
     Private Sub timerRight_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerRight.Tick
@@ -1262,7 +1267,7 @@ Public Class dotmatriks
             _iLoc.X = counter
             iAuto = False
         End If
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Invalidate()
     End Sub
 
     Private Sub timerLeftRight_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerLeftRight.Tick
@@ -1282,6 +1287,6 @@ Public Class dotmatriks
         End If
         _iLoc.X = counter
 
-        onColor = Color.FromArgb(200, 255, 0, 0)
+        Invalidate()
     End Sub
 End Class

@@ -39,12 +39,12 @@ Public Class ScoreBoard
 
     Private Sub tmTimer_Tick(sender As Object, e As EventArgs) Handles tmTimer.Tick
         ' Shown before decrementing, so starting from 3 the board shows 3, 2, 1, then the finish
-        ' panel appears when time reaches 0.
+        ' panel appears when time reaches 0; starting from 0 or less it ends at the first tick.
         dotTogo.TextShow = time
         time = time - 1
-        If time = 0 Then
-            ' A tie takes the Else branch and shows Home as winner. The check reads the displayed
-            ' scores, not the home and guest fields.
+        If time <= 0 Then
+            ' A tie takes the Else branch and shows a draw. The check reads the displayed scores,
+            ' not the home and guest fields.
             If Val(dotGuest.TextShow) > Val(dotHome.TextShow) Then
                 tmTimer.Stop()
                 dotWiner.TextShow = "Guest"
@@ -53,7 +53,7 @@ Public Class ScoreBoard
 
             Else
                 tmTimer.Stop()
-                dotWiner.TextShow = "Home"
+                dotWiner.TextShow = If(Val(dotHome.TextShow) > Val(dotGuest.TextShow), "Home", "Draw")
                 gbScore.Visible = False
                 gbFinish.Visible = True
             End If
