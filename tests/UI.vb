@@ -162,7 +162,7 @@ Module Dots
 
     ''' <summary>
     ''' Blinks the control's one letter until its counter passes 5, the bounce limit for one letter,
-    ''' then bounces it: it starts one column right, and keeps the lit colour given. Then
+    ''' then bounces it: it starts one column right, and keeps the lit colour set here. Then
     ''' insertOneByOne starts from the letter, with the blank step after it.
     ''' </summary>
     Sub AssertSwitchingStartsAfresh(control As Object)
