@@ -172,7 +172,7 @@ Public Class DotMatrix
         ' One dot grid is built per character of iText, and it is rebuilt on every paint. Empty
         ' text gives an empty array, so the glyph and drawing loops below do nothing.
         Dim uca(iText.Length - 1) As tMatrix
-        Dim xte As Char() = iText.ToCharArray
+        Dim sText As Char() = iText.ToCharArray
         Dim txe As Integer
         Dim ea As Integer
         For ea = 0 To uca.GetLength(0) - 1
@@ -187,11 +187,11 @@ Public Class DotMatrix
                 Next ii
             Next i
         Next ea
-        For txe = 0 To xte.Length - 1
+        For txe = 0 To sText.Length - 1
             ' LCase makes upper and lower case share a glyph, and "o" and "0" share one too. Any
             ' character without a Case, including space, keeps every dot False and draws as a
             ' blank cell.
-            Select Case LCase(xte(txe))
+            Select Case LCase(sText(txe))
                 Case "a"
                     uca(txe).dot(1, 0) = True
                     uca(txe).dot(2, 0) = True
@@ -707,21 +707,18 @@ Public Class DotMatrix
                     uca(txe).dot(3, 3) = True
             End Select
         Next txe
-        ' This local tanda shadows the field of the same name, so painting never changes
-        ' the left/right direction.
-        Dim tanda As Integer
+        Dim charIndex As Integer
         Dim t2 As Integer
-        For tanda = 0 To xte.Length - 1
+        For charIndex = 0 To sText.Length - 1
             Dim ty As Integer = 5
             Dim tx As Integer = 5
-            Dim ed As tMatrix = uca(tanda)
             ' Unlit dots sit on a grid of _size pixels measured from the control's origin. They
             ' ignore _iLoc and initX, so they stay still while the lit dots move. Each character's
             ' block starts 5 columns after the previous one and spans L + 4 columns, so the blocks
             ' overlap. With 3 characters and _size 10, character 1 covers x = 50 to 110.
-            Dim aLoc As Integer = (tanda * (5 * _size))
+            Dim aLoc As Integer = (charIndex * (5 * _size))
             Dim t1 As Integer
-            For t1 = 0 To ty - 1 + xte.Length - 1
+            For t1 = 0 To ty - 1 + sText.Length - 1
                 Dim x As Integer = aLoc + (t1 * (_size))
                 Dim t3 As Integer
                 For t3 = 0 To tx - 1
@@ -731,7 +728,7 @@ Public Class DotMatrix
                     c.Dispose()
                 Next t3
             Next t1
-        Next tanda
+        Next charIndex
         ' While the out-one-by-one timer runs, only characters 0 to counterout are lit. When
         ' counterout is -1, none are lit.
         If timerOutOneByOne.Enabled Then
@@ -741,7 +738,7 @@ Public Class DotMatrix
                 For c = 0 To counterout
                     ' Column 5 is always unlit, so stopping the last character at column 4 only
                     ' skips a blank column.
-                    If c = xte.Length - 1 Then
+                    If c = sText.Length - 1 Then
                         ty = 4
                     Else
                         ty = 5
@@ -757,7 +754,6 @@ Public Class DotMatrix
                             Dim x As Integer = (aLoc) + ((at1) * (_size + initX))
                             Dim y As Integer = ((_iLoc.Y) * (_size + initX)) + ((t2) * (_size + initX))
                             Dim cOn As New SolidBrush(_onColor)
-                            Dim cOff As New SolidBrush(_offColor)
                             If uca(c).dot(at1, t2) Then
                                 ' Gradient style fills a lit dot from _onShadowColor to
                                 ' _offShadowColor along the diagonal and does not use _onColor.
@@ -765,7 +761,6 @@ Public Class DotMatrix
                                 If _style = style.normal Then
                                     Graphic.FillEllipse(cOn, x, y, _size, _size)
                                 ElseIf _style = style.gradient Then
-                                    Dim gOn As Rectangle = New Rectangle(x, y, _size, _size)
                                     Dim gbOn As New Rectangle(x, y, _size, _size)
                                     Dim lgbOn As New LinearGradientBrush(gbOn, _onShadowColor, _offShadowColor, LinearGradientMode.ForwardDiagonal)
                                     Graphic.FillEllipse(lgbOn, x, y, _size, _size)
@@ -773,7 +768,6 @@ Public Class DotMatrix
                                 End If
                             End If
                             cOn.Dispose()
-                            cOff.Dispose()
                         Next t2
                     Next at1
                 Next c
@@ -795,13 +789,11 @@ Public Class DotMatrix
                         Dim x As Integer = (aLoc) + ((at1) * (_size + initX))
                         Dim y As Integer = ((_iLoc.Y) * (_size + initX)) + ((t2) * (_size + initX))
                         Dim cOn As New SolidBrush(_onColor)
-                        Dim cOff As New SolidBrush(_offColor)
                         If uca(c).dot(at1, t2) Then
 
                             If _style = style.normal Then
                                 Graphic.FillEllipse(cOn, x, y, _size, _size)
                             ElseIf _style = style.gradient Then
-                                Dim gOn As Rectangle = New Rectangle(x, y, _size, _size)
                                 Dim gbOn As New Rectangle(x, y, _size, _size)
                                 Dim lgbOn As New LinearGradientBrush(gbOn, _onShadowColor, _offShadowColor, LinearGradientMode.ForwardDiagonal)
                                 Graphic.FillEllipse(lgbOn, x, y, _size, _size)
@@ -809,7 +801,6 @@ Public Class DotMatrix
                             End If
                         End If
                         cOn.Dispose()
-                        cOff.Dispose()
                     Next t2
                 Next at1
             Next c
