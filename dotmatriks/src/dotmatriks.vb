@@ -161,7 +161,7 @@ Public Class dotmatriks
         ' One 5x5 glyph per character is built on every paint. Empty text gives zero-length
         ' arrays, and nothing is lit.
         Dim matrix(iText.Length - 1) As tMatrix
-        Dim iLength As Char() = iText.ToCharArray
+        Dim sText As Char() = iText.ToCharArray
 
         'clear matrix
         Dim j As Integer = 0
@@ -183,10 +183,10 @@ Public Class dotmatriks
         '
 
         Dim j2 As Integer = 0
-        Do While j2 <= iLength.Length - 1
+        Do While j2 <= sText.Length - 1
             ' LCase makes upper and lower case share one glyph. Any character without a Case, such
             ' as a space, stays all off; blink and insert rely on this to blank the display.
-            Select Case LCase(iLength(j2))
+            Select Case LCase(sText(j2))
                 Case "a"
                     matrix(j2).dot(1, 0) = True
                     matrix(j2).dot(2, 0) = True
@@ -922,17 +922,15 @@ Public Class dotmatriks
         'now render
 
         Dim jg As Integer = 0
-        Do While jg <= iLength.Length - 1
+        Do While jg <= sText.Length - 1
             Dim ix As Integer = 5
             Dim iy As Integer = 5
-            Dim mine As tMatrix
-            mine = matrix(jg)
             ' The off dots use a 5 * _size pitch with no initX and no _iLoc offset, so they stay
             ' put while lit dots move. Each pass covers 4 + Length columns, so passes overlap:
             ' with Length 3 and _size 4, character 1 spans x = 20 to 44.
             Dim startcol As Integer = jg * (5 * _size)
             Dim jgj As Integer = 0
-            Do While jgj <= ix - 1 + iLength.Length - 1
+            Do While jgj <= ix - 1 + sText.Length - 1
                 Dim xx As Integer = (startcol) + (jgj * _size)
                 Dim jgk As Integer = 0
                 Do While jgk <= iy - 1
@@ -955,7 +953,7 @@ Public Class dotmatriks
                 Do While jk <= counterout
                     ' The last character is read only up to column 4. Other characters also read
                     ' column 5, which is always off and acts as the gap between characters.
-                    If jk = iLength.Length - 1 Then
+                    If jk = sText.Length - 1 Then
                         iMaxX = 4
                     Else : iMaxX = 5
                     End If
@@ -974,12 +972,10 @@ Public Class dotmatriks
 
 
                             Dim onbrushTmp As New SolidBrush(_onColor)
-                            Dim offbrushTmp As New SolidBrush(_offColor)
                             If matrix(jk).dot(ji, i2) = True Then
                                 If _style = style.normal Then
                                     g.FillEllipse(onbrushTmp, iX2, iy2, _size, _size)
                                 ElseIf _style = style.gradient Then
-                                    Dim onRect As New Rectangle(iX2, iy2, _size, _size)
                                     Dim offRect As New Rectangle(iX2, iy2, _size, _size)
                                     ' Gradient dots blend _onShadowColor into _offShadowColor
                                     ' along the diagonal; _onColor is not used in this style.
@@ -989,7 +985,6 @@ Public Class dotmatriks
                                 End If
                             End If
                             onbrushTmp.Dispose()
-                            offbrushTmp.Dispose()
                             i2 = i2 + 1
                         Loop
                         ji = ji + 1
@@ -1000,8 +995,8 @@ Public Class dotmatriks
         Else
             Dim iMaxX As Short = 5
 
-            For x2 As Integer = 0 To iLength.Length - 1
-                If x2 = iLength.Length - 1 Then
+            For x2 As Integer = 0 To sText.Length - 1
+                If x2 = sText.Length - 1 Then
                     iMaxX = 4
                 Else
                     iMaxX = 5
@@ -1019,12 +1014,10 @@ Public Class dotmatriks
 
 
                         Dim onbrushTmp1 As New SolidBrush(_onColor)
-                        Dim offbrushTmp1 As New SolidBrush(_offColor)
                         If matrix(x2).dot(j1, i1) = True Then
                             If _style = style.normal Then
                                 g.FillEllipse(onbrushTmp1, iX1, iy1, _size, _size)
                             ElseIf _style = style.gradient Then
-                                Dim onRect As New Rectangle(iX1, iy1, _size, _size)
                                 Dim offRect As New Rectangle(iX1, iy1, _size, _size)
                                 ' As above, gradient style uses only the two shadow colours.
                                 Dim onGradientTmp As New LinearGradientBrush(offRect, _onShadowColor, _offShadowColor, LinearGradientMode.ForwardDiagonal)
@@ -1033,7 +1026,6 @@ Public Class dotmatriks
                             End If
                         End If
                         onbrushTmp1.Dispose()
-                        offbrushTmp1.Dispose()
                     Next
                 Next
             Next
@@ -1043,7 +1035,7 @@ Public Class dotmatriks
         If iAuto = True Then
             ' For example, Length 3, _size 4, initX 1 and _iLoc.X 0 give 3 * 6 * 5 - 2 = 88, and
             ' Height is 5 * 4 + 4 * 1 = 24.
-            Dim iwidth As Integer = (iLength.Length * 6 * (_size + initX)) - (2 * initX) + (_iLoc.X * (_size + initX))
+            Dim iwidth As Integer = (sText.Length * 6 * (_size + initX)) - (2 * initX) + (_iLoc.X * (_size + initX))
             Dim iheight As Integer = (5 * _size) + (4 * initX) + (_iLoc.Y * (_size + initX))
 
             ' Subtracting _size drops the trailing width that the 6-column pitch would otherwise
