@@ -185,19 +185,15 @@ Public Class Component1
         Dim sText() As Char = iText.ToCharArray
 
         Dim cellCols, cellRows As Integer
-        Dim i, j, k, l, m, n As Integer
-        Dim chrDm As tMatrix
+        Dim i, j, k, m As Integer
 
         Dim X, Y, coorX, coorY As Integer
         Dim lw As Integer
-        Dim loopx As Integer
+        Dim iheight As Integer
 
-        Dim aku As Integer
+        Dim iwidth As Integer
 
-        Dim onColor As SolidBrush
-        Dim loopcol, ocy, ocx, coorYo, coorXo As Integer
-        Dim stroke As SolidBrush
-        Dim koorRect As Rectangle
+        Dim onBrush As SolidBrush
         Dim iB As Drawing2D.LinearGradientBrush
 
         For R As Integer = 0 To dotM.GetLength(0) - 1
@@ -271,7 +267,6 @@ Public Class Component1
             cellRows = 5
             cellCols = 5
 
-            chrDm = dotM(i)
             m = i * (5 * _size)
             For j = 0 To cellCols - 1 + sText.Length - 1
 
@@ -287,7 +282,7 @@ Public Class Component1
                 Next
             Next
         Next
-        Dim offs As Short = 5
+        Dim iMaxX As Short = 5
         ' While timerOutOneByOne runs, only characters 0 to counterout are lit; at -1 none are.
         For i = 0 To If(timerOutOneByOne.Enabled, counterout, sText.Length - 1)
 
@@ -295,12 +290,12 @@ Public Class Component1
             ' The last character reads only columns 0 to 4, so no trailing gap column is drawn
             ' after it.
             If i = sText.Length - 1 Then
-                offs = 4
+                iMaxX = 4
             Else
-                offs = 5
+                iMaxX = 5
 
             End If
-            For j = 0 To offs
+            For j = 0 To iMaxX
                 For k = 0 To 4
                     ' Each character takes 6 cells of pitch (_size + initX). _iLoc is counted in
                     ' cells, not pixels. With _size 10 and initX 0, character 2 starts at 120 px,
@@ -308,15 +303,13 @@ Public Class Component1
                     X = ((i * (_size + initX) * 6) + (_iLoc.X * (_size + initX)))
                     lw = X + (j * (_size + initX))
                     Y = (_iLoc.Y * (_size + initX)) + (k * (_size + initX))
-                    onColor = New SolidBrush(_onColor)
-                    stroke = New SolidBrush(_offColor)
+                    onBrush = New SolidBrush(_onColor)
                     If dotM(i).dot(j, k) = True Then
                         ' In gradient style, onColor is not used. The dot is filled from
                         ' onShadowColor at the top left to offShadowColor at the bottom right.
                         If _style = style.normal Then
-                            g.FillEllipse(onColor, lw, Y, _size, _size)
+                            g.FillEllipse(onBrush, lw, Y, _size, _size)
                         ElseIf _style = style.gradient Then
-                            koorRect = New Rectangle(lw, Y, _size, _size)
                             Dim rekC As New Rectangle(lw, Y, _size, _size)
 
                             iB = New Drawing2D.LinearGradientBrush(rekC, Me._onShadowColor, Me._offShadowColor, Drawing2D.LinearGradientMode.ForwardDiagonal)
@@ -324,8 +317,7 @@ Public Class Component1
                             iB.Dispose()
                         End If
                     End If
-                    onColor.Dispose()
-                    stroke.Dispose()
+                    onBrush.Dispose()
                 Next
             Next
 
@@ -334,13 +326,13 @@ Public Class Component1
         If iAuto = True Then
 
             ' The width covers every character cell minus the last gap column. With 3 characters,
-            ' _size 10, initX 0 and no offset, aku is 180 and Width is 170, which is 17 columns.
+            ' _size 10, initX 0 and no offset, iwidth is 180 and Width is 170, which is 17 columns.
             ' Height is 5 rows, 50 px.
-            aku = (sText.Length * 6 * (_size + initX)) - (2 * initX) + (_iLoc.X * (_size + initX))
-            loopx = (5 * _size) + (4 * initX) + (_iLoc.Y * (_size + initX))
+            iwidth = (sText.Length * 6 * (_size + initX)) - (2 * initX) + (_iLoc.X * (_size + initX))
+            iheight = (5 * _size) + (4 * initX) + (_iLoc.Y * (_size + initX))
 
-            Me.Width = aku - (_size)
-            Me.Height = loopx
+            Me.Width = iwidth - (_size)
+            Me.Height = iheight
 
         End If
 
