@@ -172,7 +172,7 @@ Public Class Component1
     Dim onShaCol As Color
 
     Dim counterout As Integer
-    Dim bendera, tampung As Integer
+    Dim tampung As Integer
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         Dim g As Graphics = e.Graphics
@@ -507,10 +507,7 @@ Public Class Component1
             tampung = counter
             _iLoc.X = 0
             counter = 0
-            bendera = 1
-            If bendera = 1 Then
-                counter = 0 - (tampung) + 1
-            End If
+            counter = 0 - (tampung) + 1
         Else
             _iLoc.X = 0 - (counter)
             iAuto = False
@@ -527,10 +524,7 @@ Public Class Component1
             tampung = counter
             _iLoc.X = 0
             counter = 0
-            bendera = 1
-            If bendera = 1 Then
-                counter = 0 - (tampung) + 1
-            End If
+            counter = 0 - (tampung) + 1
         Else
             _iLoc.X = (counter)
             iAuto = False

@@ -949,17 +949,13 @@ Public Class DotMatrix
             tampung = counter
             _iLoc.X = 0
             counter = 0
-            bendera = 1
-            If bendera = 1 Then
-                counter = -tampung + 1
-            End If
+            counter = -tampung + 1
         Else
             _iLoc.X = -counter
             iAuto = False
         End If
         Me.Invalidate()
     End Sub
-    Dim bendera As Integer
     ''' <summary>
     ''' tampung holds counter at the moment of a wrap, and the restart value is derived from it.
     ''' </summary>
@@ -970,10 +966,7 @@ Public Class DotMatrix
             tampung = counter
             _iLoc.X = 0
             counter = 0
-            bendera = 1
-            If bendera = 1 Then
-                counter = -tampung + 1
-            End If
+            counter = -tampung + 1
         Else
             _iLoc.X = counter
             iAuto = False

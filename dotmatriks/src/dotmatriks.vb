@@ -1216,7 +1216,6 @@ Public Class dotmatriks
         Invalidate()
     End Sub
     Dim tampung As Integer
-    Dim bendera As Integer
     Private Sub timerLeft_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerLeft.Tick
         counter += 1
         ' Length * 5 + Length - 1 is the width of the text in dot columns: five per character plus
@@ -1225,13 +1224,10 @@ Public Class dotmatriks
             tampung = counter
             _iLoc.X = 0
             counter = 0
-            bendera = 1
-            If bendera = 1 Then
-                ' After the wrap counter is 1 - 6 * Length, so the next ticks give a positive X
-                ' and the text re-enters from the right. With Length 3 the limit is 17, so counter
-                ' 18 becomes -17. X is 0 for that tick, then 16, 15 and so on down to -17.
-                counter = -tampung + 1
-            End If
+            ' After the wrap counter is 1 - 6 * Length, so the next ticks give a positive X
+            ' and the text re-enters from the right. With Length 3 the limit is 17, so counter
+            ' 18 becomes -17. X is 0 for that tick, then 16, 15 and so on down to -17.
+            counter = -tampung + 1
 
         Else
             ' The offset is in dot pitches, so each tick moves the text one dot to the left.
@@ -1247,13 +1243,10 @@ Public Class dotmatriks
             tampung = counter
             _iLoc.X = 0
             counter = 0
-            bendera = 1
-            If bendera = 1 Then
-                ' Counter becomes negative here, so X = counter puts the text off to the left and
-                ' it scrolls back in. With Length 3, X runs 1 to 17, is 0 for one tick, then goes
-                ' -16 upward.
-                counter = -tampung + 1
-            End If
+            ' Counter becomes negative here, so X = counter puts the text off to the left and
+            ' it scrolls back in. With Length 3, X runs 1 to 17, is 0 for one tick, then goes
+            ' -16 upward.
+            counter = -tampung + 1
 
         Else
             _iLoc.X = counter
